@@ -7,7 +7,7 @@ Public Class ImageViewerForm
 
     Private Sub load_images()
         sql = "select big_image from goods_details where goods_details.prid=@prid"
-        Using myconn As New MySql.Data.MySqlClient.MySqlConnection(Form1.cn)
+        Using myconn As New MySql.Data.MySqlClient.MySqlConnection(Form1._connectionString)
             Using mycmd As New MySql.Data.MySqlClient.MySqlCommand(sql, myconn)
                 ' Label1 carries the product id and must be set before the form loads.
                 mycmd.Parameters.AddWithValue("@prid", Label1.Text)
@@ -28,7 +28,7 @@ Public Class ImageViewerForm
     End Sub
     Private Sub get_address()
         sql = "select ximgadr from catalogue_login"
-        Using myconn As New MySql.Data.MySqlClient.MySqlConnection(Form1.cn)
+        Using myconn As New MySql.Data.MySqlClient.MySqlConnection(Form1._connectionString)
             Using mycmd As New MySql.Data.MySqlClient.MySqlCommand(sql, myconn)
                 myconn.Open()
                 Using myGirdr As MySql.Data.MySqlClient.MySqlDataReader = mycmd.ExecuteReader()

@@ -36,7 +36,7 @@ Public Class registravimas
     Private Sub darbuotojo_ivedimas()
         sql = "SELECT darid, d_pav, d_var FROM dar WHERE dask=@dask and del_date is null"
 
-        Using cn1 As New MySqlConnection(Form1.cn)
+        Using cn1 As New MySqlConnection(Form1._connectionString)
             Using cmd1 As New MySqlCommand(sql, cn1)
                 cmd1.Parameters.AddWithValue("@dask", TextBox1.Text)
                 cn1.Open()
@@ -61,7 +61,7 @@ Public Class registravimas
         CharacteristicsGrid.Rows.Clear()
         CharacteristicsGrid.Columns.Clear()
         sql = "select cizid, pavad from charak_iv_zod where tipas = 'd'"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cn.Open()
                 Using rd As MySqlDataReader = cmd.ExecuteReader
@@ -83,7 +83,7 @@ Public Class registravimas
         If CharacteristicsGrid.Columns.Count > 0 Then
             CharacteristicsGrid.Rows.Add()
             sql = "select cizid, reiksme from charak_iv_dat where did = @did"
-            Using cn As New MySqlConnection(Form1.cn)
+            Using cn As New MySqlConnection(Form1._connectionString)
                 Using cmd As New MySqlCommand(sql, cn)
                     cmd.Parameters.AddWithValue("@did", darid)
                     cn.Open()
@@ -114,7 +114,7 @@ Public Class registravimas
         ' dar is joined twice: once for the employee holding the tool, and again as d on
         ' tu_registr.user for the person who issued it, shown in IssuedByColumn.
         sql = "SELECT pr_pavad, dar.d_pav, dar.d_var, d.d_pav as pavard, d.d_var as vardas, tu_registr.date FROM tu_registr  LEFT JOIN goods_v ON goods_v.prid=tu_registr.prid LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id  LEFT JOIN dar ON dar.darid=tu_registr.darid LEFT JOIN dar d ON d.darid=tu_registr.user WHERE (tu_registr.paid is null or tu_registr.paid = '') and tu_registr.darid=@darid "
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@darid", darid)
                 cn.Open()
@@ -155,7 +155,7 @@ Public Class registravimas
         ' Only the newest record for the scanned code counts (highest tu_id). Its `add` value
         ' becomes statusas: "0" enables return, while "1" and "3" enable hand-out.
         sql = "SELECT `add` as statusas,tu_registr.darid, pr_pavad, d_pav, d_var, tu_registr.prid, sandeliai.pavad FROM tu_registr LEFT JOIN dar ON dar.darid=tu_registr.darid inner JOIN goods_v ON goods_v.prid=tu_registr.prid LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id LEFT JOIN sandeliai on sandeliai.paid=tu_registr.paid  WHERE prid_info = @prid_info and goods_v.del_date is null Order by tu_id desc limit 1"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@prid_info", TextBox2.Text)
                 cn.Open()
@@ -206,7 +206,7 @@ Public Class registravimas
     End Sub
     Private Sub irankio_pavadinimas()
         sql = "SELECT scd_lipd.prid, pr_pavad FROM scd_lipd inner JOIN goods_v ON scd_lipd.prid=goods_v.prid LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id WHERE barkod=@barkod and goods_v.del_date is null"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@barkod", TextBox2.Text)
                 cn.Open()
@@ -254,7 +254,7 @@ Public Class registravimas
             MessageBox.Show("Perdavimas neimanomas!")
         ElseIf statusas = "1" Or statusas = "3" Then
             sql = "INSERT INTO tu_registr (prid, darid, `add`, date, time, prid_info, darb_info, user) VALUES(@prid, @darid, '0', @date, @time, @prid_info, @darb_info, @user)"
-            Using cn As New MySqlConnection(Form1.cn)
+            Using cn As New MySqlConnection(Form1._connectionString)
                 Using cmd As New MySqlCommand(sql, cn)
                     cmd.Parameters.AddWithValue("@prid", prid)
                     cmd.Parameters.AddWithValue("@darid", darid)
@@ -297,7 +297,7 @@ Public Class registravimas
             ' Finds the open hand-out row for this tool (`add` 0, paid null). If several match,
             ' the last one read wins. tu_reg_id stays "0" when none match.
             sql = "select tu_id from tu_registr where prid=@prid and tu_registr.`add`=0 and paid is null"
-            Using cn As New MySqlConnection(Form1.cn)
+            Using cn As New MySqlConnection(Form1._connectionString)
                 Using cmd As New MySqlCommand(sql, cn)
                     cmd.Parameters.AddWithValue("@prid", prid)
                     cn.Open()
@@ -314,7 +314,7 @@ Public Class registravimas
             ' has one. The same value goes into the new return row and into the closed hand-out
             ' row.
             sql = "SELECT paid FROM tu_registr WHERE prid=@prid and paid is not null"
-            Using cn As New MySqlConnection(Form1.cn)
+            Using cn As New MySqlConnection(Form1._connectionString)
                 Using cmd As New MySqlCommand(sql, cn)
                     cmd.Parameters.AddWithValue("@prid", prid)
                     cn.Open()
@@ -331,7 +331,7 @@ Public Class registravimas
             If statusas = "0" Then
 
                 sql = "INSERT INTO tu_registr (prid, darid, `add`, date, time, prid_info, darb_info,user, paid) VALUES(@prid, @darid, '1', @date, @time, @prid_info, @darb_info, @user, @paid)"
-                Using cn As New MySqlConnection(Form1.cn)
+                Using cn As New MySqlConnection(Form1._connectionString)
                     Using cmd As New MySqlCommand(sql, cn)
                         cmd.Parameters.AddWithValue("@prid", prid)
                         ' The return is booked to daridkam, the employee on the tool's newest
@@ -352,7 +352,7 @@ Public Class registravimas
                 ' only rows whose paid is null or empty. Without this, the returned tool stays in
                 ' the employee's list.
                 sql = "UPDATE tu_registr SET paid=@paid WHERE tu_id=@tu_id"
-                Using cn As New MySqlConnection(Form1.cn)
+                Using cn As New MySqlConnection(Form1._connectionString)
                     Using cmd As New MySqlCommand(sql, cn)
                         cmd.Parameters.AddWithValue("@paid", darbuotojas_id)
                         cmd.Parameters.AddWithValue("@tu_id", tu_reg_id)
@@ -376,7 +376,7 @@ Public Class registravimas
         ' Label11 takes the warehouse name from the last `add` = '3' record read for this tool,
         ' overwriting what irankio_ivedimas set. With no such record, it keeps the earlier value.
         sql = "SELECT pavad FROM tu_registr left join sandeliai on sandeliai.paid=tu_registr.paid where prid=@prid and tu_registr.`add` = '3'"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@prid", prid)
                 cn.Open()
@@ -388,7 +388,7 @@ Public Class registravimas
             End Using
         End Using
         sql = "SELECT prvieta FROM goods_v WHERE prid=@prid"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@prid", prid)
                 cn.Open()
@@ -446,7 +446,7 @@ Public Class registravimas
 
     Private Sub btnAtnaujinti_Click(sender As Object, e As EventArgs) Handles btnAtnaujinti.Click
         sql = "SELECT kodas FROM tu_registr_reg WHERE prefiksas='1'"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cn.Open()
                 Using rd As MySqlDataReader = cmd.ExecuteReader
@@ -465,7 +465,7 @@ Public Class registravimas
 
     Private Sub btnAtnaujint_irank_Click(sender As Object, e As EventArgs) Handles btnAtnaujint_irank.Click
         sql = "SELECT kodas FROM tu_registr_reg WHERE prefiksas='2'"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cn.Open()
                 Using rd As MySqlDataReader = cmd.ExecuteReader
@@ -485,7 +485,7 @@ Public Class registravimas
         ' with prefiksas '1'. The employee refresh therefore has to run before this one, or that
         ' code is gone.
         sql = "DELETE FROM tu_registr_reg"
-        Using cn As New MySqlConnection(Form1.cn)
+        Using cn As New MySqlConnection(Form1._connectionString)
             Using cmd As New MySqlCommand(sql, cn)
                 cn.Open()
                 Using rd As MySqlDataReader = cmd.ExecuteReader

@@ -28,7 +28,7 @@ Public Class sandeliai
                 " LEFT JOIN sandeliai ON tu_registr.paid=sandeliai.paid" &
                 " LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id" &
                 " WHERE barkod=@kodas"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 commandMsSql.Parameters.AddWithValue("@kodas", txtCode.Text)
                 connectionMsSql.Open()
@@ -71,7 +71,7 @@ Public Class sandeliai
             " LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id" &
             " LEFT JOIN sandeliai ON sandeliai.paid=tu_registr.paid" &
             " WHERE prid_info = @kodas Order by tu_id desc limit 1"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 commandMsSql.Parameters.AddWithValue("@kodas", txtCode.Text)
                 connectionMsSql.Open()
@@ -121,7 +121,7 @@ Public Class sandeliai
         Dim strs As New Dictionary(Of String, String)
         cmbSand.Items.Clear()
         sql = "SELECT paid, pavad FROM sandeliai where del_date is null"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 connectionMsSql.Open()
                 Using reader As MySqlDataReader = commandMsSql.ExecuteReader
@@ -158,7 +158,7 @@ Public Class sandeliai
         ' assigning again is still allowed.
         sql = "INSERT INTO tu_registr (prid, darid, `add`, date, time, prid_info, darb_info, user, paid)" &
                                 " VALUES(@prid, @darid, '3', @date, @time, @prid_info, '', @user, @paid)"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 commandMsSql.Parameters.AddWithValue("@prid", prid & "")
                 commandMsSql.Parameters.AddWithValue("@darid", darid & "")
@@ -213,7 +213,7 @@ Public Class sandeliai
     Private Sub btnAtnaujinti_sand_Click(sender As Object, e As EventArgs) Handles btnAtnaujinti_sand.Click
         'Paskutinės skenuotos prekės kodo nuskaitymas
         sql = "SELECT kodas FROM tu_registr_reg WHERE prefiksas='2'"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 connectionMsSql.Open()
                 Using reader As MySqlDataReader = commandMsSql.ExecuteReader
@@ -230,7 +230,7 @@ Public Class sandeliai
         End If
         'nuskaitymo failas išvalomas
         sql = "DELETE FROM tu_registr_reg"
-        Using connectionMsSql As New MySqlConnection(Form1.cn)
+        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
             Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
                 connectionMsSql.Open()
                 Using reader As MySqlDataReader = commandMsSql.ExecuteReader
