@@ -49,6 +49,7 @@ Public Class Form1
 
         tsbPlantAssign.Visible = (VELRORO_COMPANY <> "AKTINIS" And VELRORO_COMPANY <> "RESURSAS" And VELRORO_COMPANY <> "RESURSAS" And VELRORO_COMPANY <> "EVRELIO" And VELRORO_COMPANY <> "BRISABEX")
 
+        user()
         load_info()
     End Sub
 
@@ -361,7 +362,7 @@ Public Class Form1
         Dim ws As ExcelWorksheet = pck.Workbook.Worksheets.Add("Export data")
 
         ' Counts every column, hidden ones included; the loops skip the hidden ones themselves.
-        Dim iCols As Integer = dgvSource.Columns.GetColumnCount(DataGridViewElementStates.None) - 1
+        Dim iCols As Integer = dgvSource.Columns.Count - 1
 
         Dim iRowIdx As Integer = 1
         Dim iColIdx As Integer = 1
@@ -458,7 +459,7 @@ Public Class Form1
         Dim pav = New ImageViewerForm
         Dim prid As String
 
-        If dgv.Rows.Count > 1 Then
+        If dgv.Rows.Count > 0 Then
             prid = dgv.Rows(dgv.CurrentRow.Index).Cells("prid").Value
             pav.Label1.Text = prid
             check_image()
