@@ -15,6 +15,15 @@ Public Class DataGridViewAutoFilterTextBoxColumn
         AddHandler HeaderCell.ContextMenuStrip.Opening, AddressOf FillMenu
     End Sub
 
+    Protected Overrides Sub OnDataGridViewChanged()
+        MyBase.OnDataGridViewChanged()
+        If DataGridView IsNot Nothing Then AddHandler DataGridView.ColumnHeaderMouseClick, AddressOf HeaderClicked
+    End Sub
+
+    Private Sub HeaderClicked(sender As Object, e As DataGridViewCellMouseEventArgs)
+        If e.ColumnIndex = Index AndAlso e.Button = MouseButtons.Right Then HeaderCell.ContextMenuStrip.Show(Cursor.Position)
+    End Sub
+
     Private Function FilterValue() As String
         Return If(m_FilterSource IsNot Nothing AndAlso m_FilterSource Is DataGridView?.DataSource, m_FilterValue, Nothing)
     End Function
@@ -50,6 +59,10 @@ Public Class DataGridViewAutoFilterTextBoxColumn
             End If
         Next
         source.Filter = String.Join(" AND ", parts)
+        ' A .NET grid raises DataBindingComplete when its list is reset, and its owner shows the new
+        ' count there; Mono's grid does not, so it is raised here.
+        GetType(DataGridView).GetMethod("OnDataBindingComplete", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(DataGridView, {New DataGridViewBindingCompleteEventArgs(ComponentModel.ListChangedType.Reset)})
     End Sub
 
     ' Lifts every filter of the grid.
