@@ -142,8 +142,9 @@ Public Class registravimas
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Close()
-        ' After closing, Form1's Button1 is clicked, as after each recorded hand-out or return.
-        Form1.Button1.PerformClick()
+        ' After closing, Form1's Judėjimai is clicked, as after each recorded hand-out or return, so
+        ' that its list shows the new movements. (Its hidden Button1 would ignore PerformClick.)
+        Form1.tsbRefresh.PerformClick()
     End Sub
     Private Sub irankio_ivedimas()
         Button2.Enabled = False
@@ -274,7 +275,7 @@ Public Class registravimas
             MessageBox.Show("Įrankis jau perduotas!")
             Exit Sub
         End If
-        Form1.Button1.PerformClick()
+        Form1.tsbRefresh.PerformClick()
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -368,7 +369,7 @@ Public Class registravimas
                 Exit Sub
             End If
         End If
-        Form1.Button1.PerformClick()
+        Form1.tsbRefresh.PerformClick()
     End Sub
 
 

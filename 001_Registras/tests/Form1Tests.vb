@@ -108,15 +108,11 @@ Public Class Form1Tests
         main.tsbTransfer.PerformClick()
         Assert.Single(Application.OpenForms.OfType(Of registravimas))
         Dim opened As New List(Of String)
-        Dim record = Sub(dialog As Form)
-                         opened.Add(dialog.Name)
-                         dialog.Close()
-                     End Sub
-        Answering(DialogResult.OK, Sub() main.tsbPlantAssign.PerformClick(), record)
+        Answering(DialogResult.OK, Sub() main.tsbPlantAssign.PerformClick(), Sub(dialog) opened.Add(dialog.Name))
         Execute("UPDATE catalogue_login SET company = 'DEMOSTATYBA'")
         main.Dispose()
         main = OpenForm1()
-        Answering(DialogResult.OK, Sub() main.tsbTransfer.PerformClick(), record)
+        Answering(DialogResult.OK, Sub() main.tsbTransfer.PerformClick(), Sub(dialog) opened.Add(dialog.Name))
         Assert.Equal({"sandeliai", "frmRegisterTool"}, opened)
     End Sub
 

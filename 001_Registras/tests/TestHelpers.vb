@@ -11,14 +11,15 @@ Public MustInherit Class FormTest
 
     Protected Shared ReadOnly ConnectionString As String = Environment.GetEnvironmentVariable("REGISTRAS_TEST_DB")
 
-    ' Rows that every test starts from. Letters in the old one-byte form (þ, û) are corrected on
-    ' display.
+    ' Rows that every test starts from: Ona has the drill (B123), the saw (B456) is in the Vilnius
+    ' warehouse, the chisel (B789) has not moved. The saw's name has an old one-byte letter (û),
+    ' corrected on display.
     Private Shared ReadOnly Fixture As String() = {
         "INSERT INTO catalogue_login VALUES (NULL, 'http://127.0.0.1/img')",
         "INSERT INTO dar (d_pav, d_var, dask) VALUES ('Petraitis', 'Jonas', 'D001'), ('Kazlauskas', 'Ona', 'D002')",
-        "INSERT INTO pr_zodynas (pr_pavad) VALUES ('Grąþtas'), ('Pjûklas')",
-        "INSERT INTO goods_v (pr_id, g_kodas, prvieta) VALUES (1, '00123', 'Lentyna 1'), (2, '00456', NULL)",
-        "INSERT INTO scd_lipd VALUES (1, 'B123'), (2, 'B456')",
+        "INSERT INTO pr_zodynas (pr_pavad) VALUES ('Grąžtas'), ('Pjûklas'), ('Kaltas')",
+        "INSERT INTO goods_v (pr_id, g_kodas, prvieta) VALUES (1, '00123', 'Lentyna 1'), (2, '00456', NULL), (3, '00789', NULL)",
+        "INSERT INTO scd_lipd VALUES (1, 'B123'), (2, 'B456'), (3, 'B789')",
         "INSERT INTO sandeliai (pavad) VALUES ('Centrinis'), ('Vilnius')",
         "INSERT INTO tu_registr (prid, darid, `add`, date, time, prid_info, darb_info, user, paid) VALUES " &
             "(1, '2', 0, CURDATE(), '09:00:00', 'B123', 'D002', 1, NULL), (2, '', 3, CURDATE(), '10:00:00', 'B456', '', 1, '2')"}
@@ -51,7 +52,7 @@ Public MustInherit Class FormTest
     End Sub
 
     Protected Shared Function Query(ByVal sql As String) As DataTable
-        Return DBStorage.ReadData(ConnectionString, sql)
+        Return DBStorage.ReadData(ConnectionString, sql, "Result")
     End Function
 
     Protected Shared Function FindUp(ByVal relativePath As String) As String
@@ -83,10 +84,11 @@ Public MustInherit Class FormTest
     End Function
 
     ' Runs action, answering every message box it shows with answer, and handing each other modal
-    ' window it opens to inDialog, which closes it; returns the message boxes' texts.
+    ' window it opens to inDialog, then closing it; returns the message boxes' texts.
     Protected Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action, Optional ByVal inDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim handled As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 20}
             AddHandler timer.Tick,
                 Sub()
@@ -95,13 +97,19 @@ Public MustInherit Class FormTest
                             texts.Add(CStr(dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)))
                             dialog.DialogResult = answer
                         ElseIf inDialog IsNot Nothing AndAlso handled.Add(dialog) Then
-                            inDialog(dialog)
+                            Try
+                                inDialog(dialog)
+                            Catch ex As Exception
+                                failure = ex
+                            End Try
+                            dialog.Close()
                         End If
                     Next
                 End Sub
             timer.Start()
             action()
         End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return texts
     End Function
 
