@@ -9,16 +9,6 @@ Public Class RegistravimasTests
         form = Application.OpenForms.OfType(Of registravimas).Single()
     End Sub
 
-    ' Types a code into the box and presses Enter; returns the message boxes' texts.
-    Private Shared Function Enter(ByVal box As TextBox, ByVal code As String) As List(Of String)
-        box.Text = code
-        Return Answering(DialogResult.OK, Sub() Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
-    End Function
-
-    Private Shared Function Click(ByVal button As Button) As List(Of String)
-        Return Answering(DialogResult.OK, Sub() button.PerformClick())
-    End Function
-
     Private Function Taken() As String()
         Return form.ToolsTakenGrid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
             Select(Function(r) $"{r.Cells("paimti").Value}|{r.Cells("IssuedByColumn").Value}|{r.Cells("TakenDateColumn").Value}").ToArray()

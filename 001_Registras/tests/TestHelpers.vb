@@ -118,6 +118,36 @@ Public MustInherit Class FormTest
         control.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
     End Sub
 
+    ' Types a code into the box and presses Enter; returns the message boxes' texts.
+    Protected Shared Function Enter(ByVal box As TextBox, ByVal code As String) As List(Of String)
+        box.Text = code
+        Return Answering(DialogResult.OK, Sub() Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+    End Function
+
+    Protected Shared Function Click(ByVal button As Button) As List(Of String)
+        Return Answering(DialogResult.OK, Sub() button.PerformClick())
+    End Function
+
+    ' Opens the modal window that the main window's button opens, and hands it to use.
+    Protected Shared Sub WithDialog(Of T As Form)(ByVal button As Func(Of Form1, ToolStripButton), ByVal use As Action(Of T))
+        Dim main = OpenForm1()
+        Dim opened = False
+        Answering(DialogResult.OK, Sub() button(main).PerformClick(),
+                  Sub(dialog)
+                      opened = True
+                      use(DirectCast(dialog, T))
+                  End Sub)
+        Assert.True(opened)
+    End Sub
+
+    Protected Shared Function Values(ByVal grid As DataGridView, ByVal column As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).FormattedValue.ToString()).ToArray()
+    End Function
+
+    Protected Shared Function LastMovement() As String
+        Return String.Join("|", Query("SELECT prid, darid, `add`, prid_info, darb_info, user, paid, date = CURDATE() FROM tu_registr ORDER BY tu_id DESC LIMIT 1").Rows(0).ItemArray)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.OfType(Of Form).ToList()
             f.Dispose()
