@@ -163,8 +163,8 @@ Public Class registravimas
                 Using rd As MySqlDataReader = cmd.ExecuteReader
                     If rd.HasRows Then
                         While rd.Read = True
-                            Label7.Text = rd("pr_pavad") & ""
-                            Label11.Text = rd("pavad") & ""
+                            Label7.Text = charc(rd("pr_pavad") & "")
+                            Label11.Text = charc(rd("pavad") & "")
                             If rd("statusas") = "0" Then
                                 Label8.Text = "Perduotas - " & charc((rd("d_pav") & "")) & " " & charc(rd("d_var")) & ""
                                 Button2.Enabled = False

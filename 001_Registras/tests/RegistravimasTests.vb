@@ -33,7 +33,7 @@ Public Class RegistravimasTests
         Assert.Equal({"Grąžtas", "Perduotas - Kazlauskas Ona", "", "Lentyna 1"}, {form.Label7.Text, form.Label8.Text, form.Label11.Text, form.Label13.Text})
         Assert.Equal({False, True}, {form.Button2.Enabled, form.Button3.Enabled})
         Enter(form.TextBox2, "B456")
-        Assert.Equal({"Pjûklas", "...", "Vilnius", "Nenurodyta..."}, {form.Label7.Text, form.Label8.Text, form.Label11.Text, form.Label13.Text})
+        Assert.Equal({"Pjūklas", "...", "Vilnius", "Nenurodyta..."}, {form.Label7.Text, form.Label8.Text, form.Label11.Text, form.Label13.Text})
         Assert.Equal({True, False}, {form.Button2.Enabled, form.Button3.Enabled})
         Enter(form.TextBox2, "B789")
         Assert.Equal({"Kaltas", "Neperduotas", "Nepriskirtas"}, {form.Label7.Text, form.Label8.Text, form.Label11.Text})
