@@ -159,6 +159,8 @@ Public Class Form1
     End Sub
 
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles dt1.ValueChanged
+        ' Outside period mode the disabled dt2 follows dt1, so the list shows that single day.
+        If Not chkPeriod.Checked Then dt2.Value = dt1.Value
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -216,6 +218,7 @@ Public Class Form1
                 width = newWidth
             End If
         Next i
+        g.Dispose()
 
         senderComboBox.DropDownWidth = width
         Return False
@@ -338,7 +341,7 @@ Public Class Form1
             For Each column As DataGridViewColumn In dgv.Columns
                 If column.Visible = True Then
                     i = i + 1
-                    str2 = dgv.Rows(c).Cells(i - 1).Value.ToString
+                    str2 = If(dgv.Rows(c).Cells(column.Index).Value, "").ToString
                     row(i - 1) = str2
                 End If
             Next
@@ -447,6 +450,7 @@ Public Class Form1
         tspbGeneration.Visible = False
 
         pck.Save()
+        pck.Dispose()
 
         If MessageBox.Show("Eksportas sėkmingas. Atidaryti?", ":)", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Process.Start(ExcelFileName)

@@ -98,6 +98,8 @@ Public Class frmRegisterTool
 
         For i As Integer = 0 To dgvWorkers.SelectedRows.Count - 1
             Dim rowIndex As Integer = dgvWorkers.SelectedRows(i).Index
+            ' Skips a selected index that the filtered view no longer holds.
+            If DirectCast(dgvWorkers.DataSource, DataView).Count <= rowIndex Then Continue For
             Dim values As DataRow = (DirectCast(dgvWorkers.DataSource, DataView).Item(rowIndex)).Row
             selectedGroup = values.Item("darid")
             m_SelectedWorkerID = selectedGroup

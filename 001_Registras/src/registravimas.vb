@@ -42,8 +42,8 @@ Public Class registravimas
                 cn1.Open()
                 Using rd1 As MySqlDataReader = cmd1.ExecuteReader
                     ' If the code matches several rows, darid takes the last one read. On no
-                    ' match, the sub exits before the characteristics grid is rebuilt, so the
-                    ' previous grid stays.
+                    ' match, the employee is cleared and the sub exits before the
+                    ' characteristics grid is rebuilt, so the previous grid stays.
                     If rd1.HasRows Then
                         While rd1.Read = True
                             Label6.Text = charc((rd1("d_pav") & "")) & " " & charc((rd1("d_var") & ""))
@@ -53,6 +53,8 @@ Public Class registravimas
                         TextBox2.Focus()
                     Else
                         MessageBox.Show("Darbuotojas nerastas!")
+                        Label6.Text = "..."
+                        darid = Nothing
                         Exit Sub
                     End If
                 End Using
@@ -166,7 +168,7 @@ Public Class registravimas
                             Label7.Text = charc(rd("pr_pavad") & "")
                             Label11.Text = charc(rd("pavad") & "")
                             If rd("statusas") = "0" Then
-                                Label8.Text = "Perduotas - " & charc((rd("d_pav") & "")) & " " & charc(rd("d_var")) & ""
+                                Label8.Text = "Perduotas - " & charc((rd("d_pav") & "")) & " " & charc(rd("d_var") & "")
                                 Button2.Enabled = False
                                 Button3.Enabled = True
                             End If
@@ -224,6 +226,7 @@ Public Class registravimas
                     Else
                         MessageBox.Show("Įrankis su tokiu kodu nerastas!")
                         statusas = 4
+                        prid = Nothing
                         Label7.Text = "..."
                         Label8.Text = "..."
                         Label11.Text = "..."

@@ -64,6 +64,7 @@ Public Class sandeliai
         lblStorage.Text = "..."
         lblToolName.Text = "..."
         lblStatus.Text = "..."
+        darid = Nothing
 
         sql = "SELECT `add` as statusas,tu_registr.darid, ifnull(pr_pavad,'') as pr_pavad, d_pav, d_var, tu_registr.prid, sandeliai.pavad, sandeliai.paid FROM tu_registr" &
             " LEFT JOIN dar ON dar.darid=tu_registr.darid" &
@@ -83,8 +84,8 @@ Public Class sandeliai
                             lblToolName.Text = charc(reader("pr_pavad")) & ""
                             If reader("statusas") = "0" Then
                                 lblStatus.Text = "Perduotas - " & charc(reader("d_pav") & "") & " " & charc(reader("d_var") & "")
-                                ' darid is set only for a handed-out tool, otherwise it keeps its
-                                ' earlier value.
+                                ' darid is set only for a handed-out tool, otherwise it stays
+                                ' empty.
                                 darid = reader("darid")
                             End If
                             If reader("statusas") = "1" Then
@@ -108,6 +109,8 @@ Public Class sandeliai
     End Sub
 
     Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles txtCode.TextChanged
+        ' A changed code is not assigned until it is looked up: prid still belongs to the old one.
+        lblToolName.Text = "..."
     End Sub
 
     Private Sub sandeliai_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -147,8 +150,8 @@ Public Class sandeliai
         vl = vl.ToString("HH:mm:ss")
 
         paid = pavad1_key
-        ' Works only because each lookup first resets the labels to "..." and leaves the name
-        ' unchanged when no tool is found.
+        ' Works only because each lookup and each change of the code first reset the name to "..."
+        ' and a lookup leaves it unchanged when no tool is found.
         If lblToolName.Text = "..." Then
             MessageBox.Show("Nepasirinktas įrankis!")
             Exit Sub

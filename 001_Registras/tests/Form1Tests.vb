@@ -28,6 +28,9 @@ Public Class Form1Tests
         Assert.Equal(2, main.dgv.Rows.Count)
         Assert.Equal({"00456", "Pjūklas", "Perduota į sandėlį", "", Date.Today.ToString(), "10:00:00", "Vilnius"}, Cells(main.dgv.Rows(0)))
         Assert.Equal({"00123", "Grąžtas", "Perduota", "Kazlauskas Ona", Date.Today.ToString(), "09:00:00", ""}, Cells(main.dgv.Rows(1)))
+        main.dt1.Value = Date.Today.AddDays(-1)
+        main.tsbRefresh.PerformClick()
+        Assert.Equal("08:00:00", main.dgv.Rows.Cast(Of DataGridViewRow).Single().Cells("laikas").Value.ToString())
     End Sub
 
     <Fact>
@@ -89,6 +92,8 @@ Public Class Form1Tests
             Assert.Equal(Style.ExcelBorderStyle.Thin, sheet.Cells(3, 3).Style.Border.Top.Style)
             Assert.Matches("<pane [^>]*topLeftCell=""A2""[^>]*state=""frozen""", sheet.WorksheetXml.OuterXml)
         End Using
+        Answering(DialogResult.No, Sub() Raise(main.btnToExcel, "OnClick", EventArgs.Empty))
+        Assert.EndsWith(vbTab & "10:00:00" & vbTab & "12" & vbTab, IO.File.ReadAllLines(Path.Combine(Application.StartupPath, "exp.xls"))(1))
     End Sub
 
     <Fact>

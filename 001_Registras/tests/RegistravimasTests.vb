@@ -39,11 +39,17 @@ Public Class RegistravimasTests
         Assert.Equal({"Kaltas", "Neperduotas", "Nepriskirtas"}, {form.Label7.Text, form.Label8.Text, form.Label11.Text})
         Assert.Equal({True, False}, {form.Button2.Enabled, form.Button3.Enabled})
         Assert.Equal({"Įrankis su tokiu kodu nerastas!"}, Enter(form.TextBox2, "X404"))
+        Execute("UPDATE dar SET d_var = NULL WHERE darid = 2")
+        Enter(form.TextBox2, "B123")
+        Assert.Equal("Perduotas - Kazlauskas ", form.Label8.Text)
     End Sub
 
     <Fact>
     Public Sub HandOutWritesAMovementAndRefreshesTheMainList()
         Enter(form.TextBox2, "B456")
+        Assert.Equal({"Darbuotojas nerastas!", "Nepasirinktas darbuotojas!"}, Click(form.Button2))
+        Enter(form.TextBox1, "D001")
+        form.TextBox1.Text = "D404"
         Assert.Equal({"Darbuotojas nerastas!", "Nepasirinktas darbuotojas!"}, Click(form.Button2))
         Enter(form.TextBox1, "D001")
         Enter(form.TextBox2, "B789")

@@ -24,6 +24,9 @@ Public Class SandeliaiTests
         WithDialog(Of sandeliai)(Function(main) main.tsbPlantAssign,
             Sub(form)
                 Assert.Equal({"Nepasirinktas įrankis!"}, Click(form.btnAssign))
+                Enter(form.txtCode, "B123")
+                form.txtCode.Text = "B789"
+                Assert.Equal({"Nepasirinktas įrankis!"}, Click(form.btnAssign))
                 Enter(form.txtCode, "B789")
                 form.cmbSand.SelectedIndex = 0
                 Assert.Equal({"Įrankis perduotas į sandėlį!"}, Click(form.btnAssign))

@@ -45,10 +45,11 @@ public class DBStorage
             throw new System.ArgumentException("SQL statement is empty!");
         }
 
-        var objConn = new MySqlConnection(ConnString);
-        var objCmd = new MySqlCommand(Statement, objConn);
+        // Disposed when the method leaves, by a return or an exception alike.
+        using var objConn = new MySqlConnection(ConnString);
+        using var objCmd = new MySqlCommand(Statement, objConn);
         objConn.Open();
-        var objDr = objCmd.ExecuteReader();
+        using var objDr = objCmd.ExecuteReader();
 
         var objResult = new DataTable(TableName);
 
@@ -83,8 +84,8 @@ public class DBStorage
     // WARNING: Without try-catch
     public static int ExecuteAction(string Statement)
     {
-        var objConn = new MySqlConnection(ConnectionString);
-        var objCmd = new MySqlCommand(Statement, objConn);
+        using var objConn = new MySqlConnection(ConnectionString);
+        using var objCmd = new MySqlCommand(Statement, objConn);
         objConn.Open();
         var intRows = objCmd.ExecuteNonQuery();
         objConn.Close();

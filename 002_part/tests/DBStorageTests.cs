@@ -47,6 +47,18 @@ public class DBStorageTests
     }
 
     [Fact]
+    public void AFailedStatementGivesItsConnectionBack()
+    {
+        // Pools of one connection each: one that is kept after a failure leaves the next call none.
+        var readPool = Connection + "Max Pool Size=1;Connection Timeout=2;";
+        DBStorage.ConnectionString = Connection + "Max Pool Size=1;Connection Timeout=3;";
+        Assert.Throws<MySqlException>(() => DBStorage.ReadData(readPool, "SELECT * FROM no_such_table", "Result"));
+        Assert.Single(DBStorage.ReadData(readPool, "SELECT 1", "Result").Rows);
+        Assert.Throws<MySqlException>(() => DBStorage.ExecuteAction("DELETE FROM no_such_table"));
+        Assert.Equal(2, DBStorage.ExecuteAction("UPDATE dbstorage_test SET kiekis = 1"));
+    }
+
+    [Fact]
     public void AdapterWithBuilderCommandsSavesInsertsUpdatesAndDeletes()
     {
         var adapter = DBStorage.GetDBAdapter("SELECT id, pavad, kiekis FROM dbstorage_test");
