@@ -27,7 +27,7 @@ Public MustInherit Class FormTest
     Protected Sub New()
         Using cn As New MySqlConnection(ConnectionString)
             cn.Open()
-            Dim schema = File.ReadAllText(FindUp("001_Registras/db/schema.sql"))
+            Dim schema = File.ReadAllText(FindUp("Registras/db/schema.sql"))
             For Each table As Match In Regex.Matches(schema, "CREATE TABLE (\w+)")
                 Execute(cn, "DROP TABLE IF EXISTS " & table.Groups(1).Value)
             Next
