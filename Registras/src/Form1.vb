@@ -26,8 +26,7 @@ Public Class Form1
         ' The command line is split on single quotes. Part 1 is the connection string, part 3 the
         ' user id, part 5 the company. Fewer than six parts keeps the defaults above.
         If arrCommandLineParameters.Count > 5 Then
-            Dim connString = arrCommandLineParameters(1)
-            _connectionString = connString.Replace(Chr(34), "")
+            _connectionString = arrCommandLineParameters(1).Replace(Chr(34), "")
             ' Strips ODBC-only fragments so MySqlConnection can take the string.
             _connectionString = _connectionString.Replace("Provider=MSDataShape.1;Extended Properties=DRIVER={MySQL ODBC 3.51 Driver};", "")
             _connectionString = _connectionString.Replace("OPTION=149515;Persist Security Info=True;", "")
@@ -76,7 +75,7 @@ Public Class Form1
         Dim dt As DataTable 'Informacija apie irankius ir ju turejimą
         Dim headerColumn As List(Of String) = New List(Of String) 'Saraso baigtinė forma antraščių ištraukimui
         Dim bsDataSource As BindingSource = New BindingSource 'Paskutinis talpinimo etapas
-        Dim joinJudle As String = "inner" 'Jungimo sąlyga
+        Dim joinType As String = "inner" 'Jungimo sąlyga
         Dim additionalCriteria As String = " and goods_v.del_date is null " 'Patikslinamas kriterijus: kai nerodomi pašalinti - tik tuos rodyti
         Dim SqlPavad As String = "pr_pavad"
         dgv.AutoGenerateColumns = False
@@ -85,7 +84,7 @@ Public Class Form1
         If chkShowDeleted.Checked = True Then
             ' A left join keeps registry rows whose tool has no goods_v match. Deleted tools get a
             ' trailing asterisk, matching the "(*)" in the checkbox label.
-            joinJudle = "left"
+            joinType = "left"
             additionalCriteria = ""
             SqlPavad = "case when goods_v.del_date is null then pr_pavad else concat(pr_pavad,'*') end as pr_pavad"
         End If
@@ -93,8 +92,8 @@ Public Class Form1
         ' bukle: add 0 or 1 gives 'Perduota', 3 gives 'Perduota į sandėlį', any other value gives
         ' NULL. BETWEEN includes both days, so dt1 equal to dt2 lists a single day.
         sql = "SELECT g_kodas, " & SqlPavad & ",tu_registr.darid, dar.d_var, dar.d_pav, tu_registr.`add`, d.d_var as vard, d.d_pav as pavard, tu_registr.time as laikas, tu_registr.date as data, darb_info, prid_info, sandeliai.pavad as sandelis, tu_registr.prid, concat(dar.d_pav, ' ',dar.d_var) as vardas, " & _
-            " case when tu_registr.add=1 or tu_registr.`add` = 0 then 'Perduota' else case when tu_registr.add = 3 then 'Perduota į sandėlį' end end as bukle FROM tu_registr " & joinJudle & " JOIN goods_v ON tu_registr.prid=goods_v.prid " & additionalCriteria &
-            " " & joinJudle & " JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id LEFT JOIN dar ON dar.darid=tu_registr.darid " &
+            " case when tu_registr.add=1 or tu_registr.`add` = 0 then 'Perduota' else case when tu_registr.add = 3 then 'Perduota į sandėlį' end end as bukle FROM tu_registr " & joinType & " JOIN goods_v ON tu_registr.prid=goods_v.prid " & additionalCriteria &
+            " " & joinType & " JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id LEFT JOIN dar ON dar.darid=tu_registr.darid " &
             " LEFT JOIN sandeliai ON sandeliai.paid=tu_registr.paid" &
             " LEFT JOIN dar as d on d.darid=tu_registr.user" &
             " where date BETWEEN '" + dt1.Value.ToString("yyyy-MM-dd") + "' and '" + dt2.Value.ToString("yyyy-MM-dd") + "' "
@@ -114,8 +113,8 @@ Public Class Form1
             ' timestamp. Example: moves at 09:00 and 14:30 keep only the 14:30 row. Two records
             ' with the same timestamp both come through.
             sql = "select g_kodas, " & SqlPavad & ", tu_registr.prid,case when ifnull(dar.d_pav,'') <> '' then fulldate else '' end as  fulldate, tu_id, case when `add` = 0 or `add` = 3 then concat(dar.d_pav,' ', dar.d_var) else '' end as vardas,ifnull(sandeliai.pavad,'') as sandelis, `add` from (select ifnull(g_kodas,'') as g_kodas," &
-              "ifnull(pr_pavad,'') as pr_pavad, tu_registr.prid, max(cast(concat(date, ' ', time) as datetime)) as fulldate, goods_v.del_date as tool_del_date FROM tu_registr " & joinJudle & " JOIN goods_v ON tu_registr.prid=goods_v.prid " & additionalCriteria &
-            " " & joinJudle & " JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id LEFT JOIN dar ON dar.darid=tu_registr.darid " &
+              "ifnull(pr_pavad,'') as pr_pavad, tu_registr.prid, max(cast(concat(date, ' ', time) as datetime)) as fulldate, goods_v.del_date as tool_del_date FROM tu_registr " & joinType & " JOIN goods_v ON tu_registr.prid=goods_v.prid " & additionalCriteria &
+            " " & joinType & " JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id LEFT JOIN dar ON dar.darid=tu_registr.darid " &
             " LEFT JOIN sandeliai ON sandeliai.paid=tu_registr.paid" &
             " where date <= '" + dt1.Value.ToString("yyyy-MM-dd") +
             "' and (ifnull(g_kodas,'') <> '' or ifnull(pr_pavad,'') <> '' and (ifnull(dar.d_var,'') <> '' or ifnull(sandeliai.pavad,'') <> ''))" +
@@ -147,18 +146,17 @@ Public Class Form1
         ' Refreshes the filter status label for the newly bound data.
         Call dgv_DataBindingComplete(Me.dgv, New System.Windows.Forms.DataGridViewBindingCompleteEventArgs(System.ComponentModel.ListChangedType.ItemChanged))
 
-        ' Indexes follow the designer column order: 2 Veiksmas (bukle), 4 Data, 5 Laikas, 6
-        ' Paimtas (fulldate). The stock query returns no bukle, data or laikas, and only it
-        ' returns fulldate. Reordering designer columns breaks this.
-        dgv.Columns(2).Visible = Not ShowStock
-        dgv.Columns(4).Visible = Not ShowStock
-        dgv.Columns(5).Visible = Not ShowStock
+        ' The stock query returns no bukle (Veiksmas), data or laikas, and only it returns
+        ' fulldate (Paimtas).
+        veiksm.Visible = Not ShowStock
+        data.Visible = Not ShowStock
+        laikas.Visible = Not ShowStock
 
-        dgv.Columns(6).Visible = ShowStock
+        Paimtas.Visible = ShowStock
 
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles dt1.ValueChanged
+    Private Sub dt1_ValueChanged(sender As Object, e As EventArgs) Handles dt1.ValueChanged
         ' Outside period mode the disabled dt2 follows dt1, so the list shows that single day.
         If Not chkPeriod.Checked Then dt2.Value = dt1.Value
     End Sub
@@ -211,8 +209,8 @@ Public Class Form1
         Dim vertScrollBarWidth As Integer = If(senderComboBox.Items.Count > senderComboBox.MaxDropDownItems, System.Windows.Forms.SystemInformation.VerticalScrollBarWidth, 0)
 
         Dim newWidth As Integer
-        For i As Integer = 0 To CType(sender, ComboBox).Items.Count - 1
-            Dim s As String = CType(sender, ComboBox).GetItemText(CType(sender, ComboBox).Items.Item(i))
+        For i As Integer = 0 To senderComboBox.Items.Count - 1
+            Dim s As String = senderComboBox.GetItemText(senderComboBox.Items.Item(i))
             newWidth = CInt(g.MeasureString(s, font).Width) + vertScrollBarWidth
             If width < newWidth Then
                 width = newWidth
@@ -283,7 +281,7 @@ Public Class Form1
         ' line holds the column captions.
         Dim CsvExcelDir As String = Application.StartupPath & "/exp.xls"
 
-        Dim writr As StreamWriter = New StreamWriter(CType(File.Create(CsvExcelDir), System.IO.Stream), System.Text.Encoding.Default)
+        Dim writr As StreamWriter = New StreamWriter(File.Create(CsvExcelDir), System.Text.Encoding.Default)
 
         Dim row As DataRow
         Dim value As String = String.Empty 'the string to hold the cells
@@ -323,7 +321,6 @@ Public Class Form1
         Dim col As DataColumn
         Dim row As DataRow
         Dim i As Integer
-        Dim str2 As String
 
         For Each column As DataGridViewColumn In dgv.Columns
             If column.Visible = True Then
@@ -341,8 +338,7 @@ Public Class Form1
             For Each column As DataGridViewColumn In dgv.Columns
                 If column.Visible = True Then
                     i = i + 1
-                    str2 = If(dgv.Rows(c).Cells(column.Index).Value, "").ToString
-                    row(i - 1) = str2
+                    row(i - 1) = If(dgv.Rows(c).Cells(column.Index).Value, "").ToString
                 End If
             Next
         Next
