@@ -14,7 +14,7 @@ Public Class sandeliai
     ''' <summary>
     ''' Pressing Enter runs the lookup, so a scanner that sends Enter fills the labels at once.
     ''' </summary>
-    Private Sub TextBox2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCode.KeyPress
+    Private Sub txtCode_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCode.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             irankio_ivedimas()
         End If
@@ -28,11 +28,11 @@ Public Class sandeliai
                 " LEFT JOIN sandeliai ON tu_registr.paid=sandeliai.paid" &
                 " LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id" &
                 " WHERE barkod=@kodas"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                commandMsSql.Parameters.AddWithValue("@kodas", txtCode.Text)
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                command.Parameters.AddWithValue("@kodas", txtCode.Text)
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                     ' When the joins return several rows, the last row read decides what the
                     ' labels show and which prid is kept.
                     If reader.HasRows Then
@@ -72,11 +72,11 @@ Public Class sandeliai
             " LEFT JOIN pr_zodynas ON pr_zodynas.pr_id=goods_v.pr_id" &
             " LEFT JOIN sandeliai ON sandeliai.paid=tu_registr.paid" &
             " WHERE prid_info = @kodas Order by tu_id desc limit 1"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                commandMsSql.Parameters.AddWithValue("@kodas", txtCode.Text)
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                command.Parameters.AddWithValue("@kodas", txtCode.Text)
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                     If reader.HasRows = True Then
                         While reader.Read
                             ' No & "" is needed here because ifnull in the query never returns
@@ -108,7 +108,7 @@ Public Class sandeliai
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles txtCode.TextChanged
+    Private Sub txtCode_TextChanged(sender As Object, e As EventArgs) Handles txtCode.TextChanged
         ' A changed code is not assigned until it is looked up: prid still belongs to the old one.
         lblToolName.Text = "..."
     End Sub
@@ -124,32 +124,31 @@ Public Class sandeliai
         Dim strs As New Dictionary(Of String, String)
         cmbSand.Items.Clear()
         sql = "SELECT paid, pavad FROM sandeliai where del_date is null"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                     While reader.Read
                         strs.Add(reader.Item("paid"), charc(reader.Item("pavad") & ""))
                     End While
                 End Using
             End Using
         End Using
-        ' Binding the dictionary makes SelectedItem a KeyValuePair, which Button2_Click casts back
+        ' Binding the dictionary makes SelectedItem a KeyValuePair, which btnAssign_Click casts back
         ' to read the paid key.
         cmbSand.DataSource = New BindingSource(strs, Nothing)
         cmbSand.DisplayMember = "Value"
         cmbSand.ValueMember = "Key"
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnAssign.Click
+    Private Sub btnAssign_Click(sender As Object, e As EventArgs) Handles btnAssign.Click
         Dim kvp As KeyValuePair(Of String, String) = cmbSand.SelectedItem
-        Dim pavad1_key As String = kvp.Key
         Dim day As DateTime = DateTime.Today
         day = day.ToString("yyyy-MM-dd")
         Dim vl As DateTime = DateTime.Now
         vl = vl.ToString("HH:mm:ss")
 
-        paid = pavad1_key
+        paid = kvp.Key
         ' Works only because each lookup and each change of the code first reset the name to "..."
         ' and a lookup leaves it unchanged when no tool is found.
         If lblToolName.Text = "..." Then
@@ -161,24 +160,24 @@ Public Class sandeliai
         ' assigning again is still allowed.
         sql = "INSERT INTO tu_registr (prid, darid, `add`, date, time, prid_info, darb_info, user, paid)" &
                                 " VALUES(@prid, @darid, '3', @date, @time, @prid_info, '', @user, @paid)"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                commandMsSql.Parameters.AddWithValue("@prid", prid & "")
-                commandMsSql.Parameters.AddWithValue("@darid", darid & "")
-                commandMsSql.Parameters.AddWithValue("@date", CStr(day))
-                commandMsSql.Parameters.AddWithValue("@time", CStr(vl))
-                commandMsSql.Parameters.AddWithValue("@prid_info", txtCode.Text)
-                commandMsSql.Parameters.AddWithValue("@user", Form1.user_darid & "")
-                commandMsSql.Parameters.AddWithValue("@paid", paid & "")
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                command.Parameters.AddWithValue("@prid", prid & "")
+                command.Parameters.AddWithValue("@darid", darid & "")
+                command.Parameters.AddWithValue("@date", CStr(day))
+                command.Parameters.AddWithValue("@time", CStr(vl))
+                command.Parameters.AddWithValue("@prid_info", txtCode.Text)
+                command.Parameters.AddWithValue("@user", Form1.user_darid & "")
+                command.Parameters.AddWithValue("@paid", paid & "")
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                 End Using
             End Using
         End Using
         MessageBox.Show("Įrankis perduotas į sandėlį!")
 
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
@@ -216,10 +215,10 @@ Public Class sandeliai
     Private Sub btnAtnaujinti_sand_Click(sender As Object, e As EventArgs) Handles btnAtnaujinti_sand.Click
         'Paskutinės skenuotos prekės kodo nuskaitymas
         sql = "SELECT kodas FROM tu_registr_reg WHERE prefiksas='2'"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                     ' With several matching rows, the last one read wins.
                     While reader.Read
                         txtCode.Text = reader("kodas") & ""
@@ -233,10 +232,10 @@ Public Class sandeliai
         End If
         'nuskaitymo failas išvalomas
         sql = "DELETE FROM tu_registr_reg"
-        Using connectionMsSql As New MySqlConnection(Form1._connectionString)
-            Using commandMsSql As New MySqlCommand(sql, connectionMsSql)
-                connectionMsSql.Open()
-                Using reader As MySqlDataReader = commandMsSql.ExecuteReader
+        Using connection As New MySqlConnection(Form1._connectionString)
+            Using command As New MySqlCommand(sql, connection)
+                connection.Open()
+                Using reader As MySqlDataReader = command.ExecuteReader
                 End Using
             End Using
         End Using
