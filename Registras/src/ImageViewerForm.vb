@@ -12,10 +12,10 @@ Public Class ImageViewerForm
                 ' Label1 carries the product id and must be set before the form loads.
                 mycmd.Parameters.AddWithValue("@prid", Label1.Text)
                 myconn.Open()
-                Using myGirdr As MySql.Data.MySqlClient.MySqlDataReader = mycmd.ExecuteReader()
-                    If myGirdr.HasRows Then
-                        While myGirdr.Read()
-                            ListBox1.Items.Add(myGirdr("big_image"))
+                Using myReader As MySql.Data.MySqlClient.MySqlDataReader = mycmd.ExecuteReader()
+                    If myReader.HasRows Then
+                        While myReader.Read()
+                            ListBox1.Items.Add(myReader("big_image"))
                         End While
                     Else
                         ' The placeholder keeps the list non-empty, so SetSelected(0) on load
@@ -31,11 +31,11 @@ Public Class ImageViewerForm
         Using myconn As New MySql.Data.MySqlClient.MySqlConnection(Form1._connectionString)
             Using mycmd As New MySql.Data.MySqlClient.MySqlCommand(sql, myconn)
                 myconn.Open()
-                Using myGirdr As MySql.Data.MySqlClient.MySqlDataReader = mycmd.ExecuteReader()
-                    While myGirdr.Read()
+                Using myReader As MySql.Data.MySqlClient.MySqlDataReader = mycmd.ExecuteReader()
+                    While myReader.Read()
                         ' Appending an empty string turns a NULL value into an empty string; with
                         ' several rows, the last one wins.
-                        adresas = myGirdr("ximgadr") & ""
+                        adresas = myReader("ximgadr") & ""
                     End While
                 End Using
             End Using

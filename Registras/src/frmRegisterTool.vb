@@ -93,16 +93,16 @@ Public Class frmRegisterTool
 
     Private Sub dgvWorkers_SelectionChanged(sender As Object, e As EventArgs) Handles dgvWorkers.SelectionChanged
         ' Stays 0 when no row is selected, so the history query then runs for darid 0.
-        Dim selectedGroup As Integer = 0
+        Dim selectedWorkerID As Integer = 0
         Dim dt As DataTable
 
         For i As Integer = 0 To dgvWorkers.SelectedRows.Count - 1
             Dim rowIndex As Integer = dgvWorkers.SelectedRows(i).Index
             ' Skips a selected index that the filtered view no longer holds.
             If DirectCast(dgvWorkers.DataSource, DataView).Count <= rowIndex Then Continue For
-            Dim values As DataRow = (DirectCast(dgvWorkers.DataSource, DataView).Item(rowIndex)).Row
-            selectedGroup = values.Item("darid")
-            m_SelectedWorkerID = selectedGroup
+            Dim values As DataRow = DirectCast(dgvWorkers.DataSource, DataView).Item(rowIndex).Row
+            selectedWorkerID = values.Item("darid")
+            m_SelectedWorkerID = selectedWorkerID
             m_SelectedWorkerCode = values.Item("dask")
             m_SelectedWorkerName = values.Item("darbuotojas")
             txtWorker.Text = values.Item("darbuotojas")
@@ -118,7 +118,7 @@ Public Class frmRegisterTool
                     LEFT JOIN dar ON dar.darid=tu_registr.darid 
                     LEFT JOIN dar d ON d.darid=tu_registr.user 
                     WHERE tu_registr.darid='{0}' 
-                    GROUP BY pr_pavad,prid_info,CONCAT(d.d_pav,' ',d.d_var)", selectedGroup), "Result")
+                    GROUP BY pr_pavad,prid_info,CONCAT(d.d_pav,' ',d.d_var)", selectedWorkerID), "Result")
         DBStorage.CorrectData(dt, New List(Of String)({"irankis", "registravo"}), False, True)
         dgvPickedUpTools.DataSource = dt.DefaultView
     End Sub
