@@ -152,10 +152,9 @@ public class DBStorage
 
         foreach (var pair in Parameters)
         {
-            var paramInfo = pair;
             // SourceColumn binds the parameter to a DataTable column, so Update fills it from each
             // row. Keys become the parameter names.
-            objNewCommand.Parameters.Add(pair.Key, paramInfo.Value.ParamType, paramInfo.Value.ParamSize, paramInfo.Value.SourceColumn);
+            objNewCommand.Parameters.Add(pair.Key, pair.Value.ParamType, pair.Value.ParamSize, pair.Value.SourceColumn);
         }
 
         return objNewCommand;
