@@ -46,7 +46,7 @@ Public Class registravimas
                     ' characteristics grid is rebuilt, so the previous grid stays.
                     If rd1.HasRows Then
                         While rd1.Read = True
-                            Label6.Text = charc((rd1("d_pav") & "")) & " " & charc((rd1("d_var") & ""))
+                            Label6.Text = charc(rd1("d_pav") & "") & " " & charc(rd1("d_var") & "")
                             darid = rd1("darid")
                         End While
                         paimti_irankiai()
@@ -70,7 +70,7 @@ Public Class registravimas
                     If rd.HasRows Then
                         While rd.Read = True
                             Dim txt As New DataGridViewTextBoxColumn
-                            txt.HeaderText = charc((rd("pavad") & ""))
+                            txt.HeaderText = charc(rd("pavad") & "")
                             ' The column name holds cizid so that values from charak_iv_dat can be
                             ' matched to their column below.
                             txt.Name = rd("cizid")
@@ -98,7 +98,7 @@ Public Class registravimas
                                         ' so the row just added sits at Count - 2. After one
                                         ' Rows.Add on an empty grid, Count is 2 and the target
                                         ' index is 0.
-                                        CharacteristicsGrid.Rows(CharacteristicsGrid.Rows.Count - 2).Cells(col.Index).Value = (rd("reiksme") & "")
+                                        CharacteristicsGrid.Rows(CharacteristicsGrid.Rows.Count - 2).Cells(col.Index).Value = rd("reiksme") & ""
                                         Exit For
                                     End If
                                 Next
@@ -168,7 +168,7 @@ Public Class registravimas
                             Label7.Text = charc(rd("pr_pavad") & "")
                             Label11.Text = charc(rd("pavad") & "")
                             If rd("statusas") = "0" Then
-                                Label8.Text = "Perduotas - " & charc((rd("d_pav") & "")) & " " & charc(rd("d_var") & "")
+                                Label8.Text = "Perduotas - " & charc(rd("d_pav") & "") & " " & charc(rd("d_var") & "")
                                 Button2.Enabled = False
                                 Button3.Enabled = True
                             End If
@@ -288,7 +288,7 @@ Public Class registravimas
         Dim timex As New Date
         timex = Date.Now
         timex = (timex.ToString("HH:mm:ss"))
-        Dim darbuotojas_id As String = "0"
+        Dim sandelio_id As String = "0"
         Dim tu_reg_id As String = "0"
         ' The lookups run again so the return acts on the codes currently in the text boxes.
         darbuotojo_ivedimas()
@@ -314,7 +314,7 @@ Public Class registravimas
                     End Using
                 End Using
             End Using
-            ' darbuotojas_id keeps the paid of the last matching row read, and stays "0" if no row
+            ' sandelio_id keeps the paid of the last matching row read, and stays "0" if no row
             ' has one. The same value goes into the new return row and into the closed hand-out
             ' row.
             sql = "SELECT paid FROM tu_registr WHERE prid=@prid and paid is not null"
@@ -325,7 +325,7 @@ Public Class registravimas
                     Using rd As MySqlDataReader = cmd.ExecuteReader
                         If rd.HasRows Then
                             While rd.Read = True
-                                darbuotojas_id = rd("paid")
+                                sandelio_id = rd("paid")
                             End While
                         End If
                     End Using
@@ -346,7 +346,7 @@ Public Class registravimas
                         cmd.Parameters.AddWithValue("@prid_info", TextBox2.Text)
                         cmd.Parameters.AddWithValue("@darb_info", TextBox1.Text)
                         cmd.Parameters.AddWithValue("@user", CStr(Form1.user_darid))
-                        cmd.Parameters.AddWithValue("@paid", darbuotojas_id)
+                        cmd.Parameters.AddWithValue("@paid", sandelio_id)
                         cn.Open()
                         Using rd As MySqlDataReader = cmd.ExecuteReader
                         End Using
@@ -358,7 +358,7 @@ Public Class registravimas
                 sql = "UPDATE tu_registr SET paid=@paid WHERE tu_id=@tu_id"
                 Using cn As New MySqlConnection(Form1._connectionString)
                     Using cmd As New MySqlCommand(sql, cn)
-                        cmd.Parameters.AddWithValue("@paid", darbuotojas_id)
+                        cmd.Parameters.AddWithValue("@paid", sandelio_id)
                         cmd.Parameters.AddWithValue("@tu_id", tu_reg_id)
                         cn.Open()
                         Using rd As MySqlDataReader = cmd.ExecuteReader
